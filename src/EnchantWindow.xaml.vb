@@ -8,8 +8,8 @@ Public Class EnchantWindow
 
     ''' <summary>
     ''' The entity ID box is enabled only when id22 is "spawn_egg". The shared fragments et, dis,
-    ''' ech and tags are emptied so each opening builds a new tag. at is cleared at the end of
-    ''' generate_Click.
+    ''' ech and tags are emptied so each opening builds a new tag, and p1 to p5 go back to "0" as
+    ''' the 百分比 boxes start unchecked. at is cleared at the end of generate_Click.
     ''' </summary>
     Private Sub MetroWindow_Loaded(sender As Object, e As RoutedEventArgs)
         If id22 = "spawn_egg" Then
@@ -21,6 +21,11 @@ Public Class EnchantWindow
         dis = ""
         ech = ""
         tags = ""
+        p1 = "0"
+        p2 = "0"
+        p3 = "0"
+        p4 = "0"
+        p5 = "0"
     End Sub
 
     ''' <summary>

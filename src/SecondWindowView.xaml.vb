@@ -403,6 +403,12 @@ Public Class SecondWindowView
         End If
 
         If CheckBox5.IsChecked = True Then
+            ' Each modifier's Operation is "1" when its 百分比 box is checked, else "0".
+            p1 = If(AttackOperation.IsChecked = True, "1", "0")
+            p2 = If(RangeOperation.IsChecked = True, "1", "0")
+            p3 = If(HealthOperation.IsChecked = True, "1", "0")
+            p4 = If(KnockbackOperation.IsChecked = True, "1", "0")
+            p5 = If(SpeedOperation.IsChecked = True, "1", "0")
             ' The attribute fragment needs a leading comma when any of the three earlier fragments
             ' is non-empty.
             If ett <> "" Or ench <> "" Or diss <> "" Then
