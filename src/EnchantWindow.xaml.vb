@@ -344,14 +344,14 @@ Public Class EnchantWindow
                 Next
                 ' Cuts the trailing comma carried by the last list entry before the closing
                 ' bracket.
-                ech = ech.Remove(ech.Length - 1, 1)
+                If ech.EndsWith(",") Then ech = ech.Remove(ech.Length - 1, 1)
             Else
                 ech = ech + "ench:["
                 For Each Item In ListBox1.Items
                     Debug.Print(Item.ToString)
                     ech = ech + Item
                 Next
-                ech = ech.Remove(ech.Length - 1, 1)
+                If ech.EndsWith(",") Then ech = ech.Remove(ech.Length - 1, 1)
             End If
             ech = ech + "]"
         End If
@@ -425,7 +425,7 @@ Public Class EnchantWindow
                     at += "{Operation:" + p5 & ",UUIDLeast:645243176,UUIDMost:645243176,Amount:" + SpeedTextBox.Text + ",AttributeName:generic.movementSpeed,Name:Speed},"
                 End If
                 ' Removes the trailing comma of the last modifier written.
-                at = at.Remove(at.Length - 1, 1)
+                If at.EndsWith(",") Then at = at.Remove(at.Length - 1, 1)
                 at += "]"
             Else
                 at = ""
@@ -445,7 +445,7 @@ Public Class EnchantWindow
                 If Not SpeedTextBox.Text = "" Then
                     at += "{Operation:" + p5 & ",UUIDLeast:645243176,UUIDMost:645243176,Amount:" + SpeedTextBox.Text + ",AttributeName:generic.movementSpeed,Name:Speed},"
                 End If
-                at = at.Remove(at.Length - 1, 1)
+                If at.EndsWith(",") Then at = at.Remove(at.Length - 1, 1)
                 at += "]"
             End If
         End If

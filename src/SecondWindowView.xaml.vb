@@ -337,14 +337,14 @@ Public Class SecondWindowView
                 ' Every list entry ends in a comma, so dropping the last character removes the
                 ' comma after the final entry. For example, entries "{id:0,lvl:1}," and
                 ' "{id:16,lvl:5}," give "ench:[{id:0,lvl:1},{id:16,lvl:5}" before "]" is added.
-                ench = ench.Remove(ench.Length - 1, 1)
+                If ench.EndsWith(",") Then ench = ench.Remove(ench.Length - 1, 1)
             Else
                 ench += "ench:["
                 For Each item In ListBox1.Items
                     Debug.Print(item.ToString())
                     ench += item
                 Next
-                ench = ench.Remove(ench.Length - 1, 1)
+                If ench.EndsWith(",") Then ench = ench.Remove(ench.Length - 1, 1)
             End If
             ench += "]"
         End If
@@ -438,7 +438,7 @@ Public Class SecondWindowView
 
                 ' Each modifier ends in a comma, so this strips the one after the last modifier
                 ' before the list is closed.
-                aat = aat.Remove(aat.Length - 1, 1)
+                If aat.EndsWith(",") Then aat = aat.Remove(aat.Length - 1, 1)
                 aat += "]"
             Else
                 aat = ""
@@ -463,7 +463,7 @@ Public Class SecondWindowView
                     aat = aat & "{Operation:" & p5 & ",UUIDLeast:645243176,UUIDMost:645243176,Amount:" & SpeedBox.Text & ",AttributeName:generic.movementSpeed,Name:Speed},"
                 End If
 
-                aat = aat.Remove(aat.Length - 1, 1)
+                If aat.EndsWith(",") Then aat = aat.Remove(aat.Length - 1, 1)
                 aat += "]"
             End If
         End If

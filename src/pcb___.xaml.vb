@@ -25,9 +25,9 @@ Public Class pcb代码
 
                 If SaveFileDialog_Current_Location.ShowDialog() = True Then
                     pcbenabled = 0
-                    ' The settings header goes before the source. Append mode adds to an existing
-                    ' file rather than replacing it.
-                    My.Computer.FileSystem.WriteAllText(SaveFileDialog_Current_Location.FileName, powercb & pcb1.Text, True)
+                    ' The settings header goes before the source. An existing file, whose overwrite
+                    ' the dialog has confirmed, is replaced.
+                    My.Computer.FileSystem.WriteAllText(SaveFileDialog_Current_Location.FileName, powercb & pcb1.Text, False)
                     ' This is skipped if the write throws, so the header stays set until the next
                     ' dialog load clears it.
                     powercb = ""
