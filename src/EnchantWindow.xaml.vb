@@ -368,10 +368,10 @@ Public Class EnchantWindow
                 If Not LoreTextBox.Text = "" Then
                     dis += "Lore:["
                     Dim i As Integer = 0
-                    ' Lore text is split on vbNewLine, and each piece becomes a numbered entry
+                    ' Lore text is split on vbCrLf, and each piece becomes a numbered entry
                     ' written as index:"text".
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbNewLine)
-                    For i = 0 To getLNn(LoreTextBox.Text.ToString)
+                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbCrLf)
+                    For i = 0 To getLN(LoreTextBox.Text.ToString)
                         ' Example: index 0 with the line hello adds 0:"hello", and the comma after
                         ' the final entry is removed below.
                         loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
@@ -388,8 +388,8 @@ Public Class EnchantWindow
                 If Not LoreTextBox.Text = "" Then
                     dis += "Lore:["
                     Dim i As Integer = 0
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbNewLine)
-                    For i = 0 To getLNn(LoreTextBox.Text.ToString)
+                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbCrLf)
+                    For i = 0 To getLN(LoreTextBox.Text.ToString)
                         loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
                     Next
                     loo = loo.Remove(loo.Length - 1, 1)

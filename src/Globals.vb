@@ -33,16 +33,9 @@ Public Module Globals
     Public pcbenabled As Integer = 0
 
     ''' <summary>
-    ''' The last index of the Lore lines, split on vbCrLf as SecondWindowView splits them.
+    ''' The last index of the Lore lines, split on vbCrLf as both NBT windows split them.
     ''' </summary>
     Public Function getLN(text As String) As Integer
         Return UBound(Split(text, vbCrLf))
-    End Function
-
-    ''' <summary>
-    ''' The same for EnchantWindow, which splits on vbNewLine, that is vbCrLf.
-    ''' </summary>
-    Public Function getLNn(text As String) As Integer
-        Return getLN(text)
     End Function
 End Module

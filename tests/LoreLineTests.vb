@@ -8,9 +8,7 @@ Public Class LoreLineTests
     Public Sub LastIndexIsTheLastLineOfTheSplit()
         Assert.Equal(0, getLN("hello"))
         Assert.Equal(2, getLN("a" & vbCrLf & "b" & vbCrLf & "c"))
-        Assert.Equal(2, getLNn("a" & vbCrLf & "b" & vbCrLf & "c"))
         ' A bare line feed is not a break to the split, so the text stays one line.
         Assert.Equal(0, getLN("a" & vbLf & "b"))
-        Assert.Equal(0, getLNn("a" & vbLf & "b"))
     End Sub
 End Class
