@@ -275,7 +275,7 @@ Public Class EnchantWindow
         End If
     End Sub
 
-    Private Sub RangeCheckBox_Checked(sender As Object, e As RoutedEventArgs) Handles RangeCheckBox.Click
+    Private Sub RangeCheckBox_Click(sender As Object, e As RoutedEventArgs) Handles RangeCheckBox.Click
         If RangeCheckBox.IsChecked = True Then
             RangeTextBox.IsEnabled = True
             RangeOperationCheckBox.IsEnabled = True
@@ -285,7 +285,7 @@ Public Class EnchantWindow
         End If
     End Sub
 
-    Private Sub HealthCheckBox_Checked(sender As Object, e As RoutedEventArgs) Handles HealthCheckBox.Click
+    Private Sub HealthCheckBox_Click(sender As Object, e As RoutedEventArgs) Handles HealthCheckBox.Click
         If HealthCheckBox.IsChecked = True Then
             HealthTextBox.IsEnabled = True
             HealthOperationCheckBox.IsEnabled = True
@@ -466,7 +466,7 @@ Public Class EnchantWindow
     ''' <summary>
     ''' The p1 value set here is inserted directly as the Attack modifier's Operation.
     ''' </summary>
-    Private Sub AttackOperationCheckBox_Checked(sender As Object, e As RoutedEventArgs) Handles AttackOperationCheckBox.Click
+    Private Sub AttackOperationCheckBox_Click(sender As Object, e As RoutedEventArgs) Handles AttackOperationCheckBox.Click
         If AttackOperationCheckBox.IsChecked = True Then
             p1 = "1"
         Else
