@@ -363,15 +363,15 @@ Public Class EnchantWindow
                 ' This reads NameTextBox whatever the state of CheckBox3; that checkbox only
                 ' enables the box.
                 If Not NameTextBox.Text = "" Then
-                    dis = dis + "Name:" + Chr(34) + NameTextBox.Text.ToString + Chr(34) + ","
+                    dis = dis + "Name:" + Chr(34) + NameTextBox.Text + Chr(34) + ","
                 End If
                 If Not LoreTextBox.Text = "" Then
                     dis += "Lore:["
                     Dim i As Integer = 0
                     ' Lore text is split on vbCrLf, and each piece becomes a numbered entry
                     ' written as index:"text".
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbCrLf)
-                    For i = 0 To getLN(LoreTextBox.Text.ToString)
+                    Dim LienChuoi() As String = Split(LoreTextBox.Text, vbCrLf)
+                    For i = 0 To getLN(LoreTextBox.Text)
                         ' Example: index 0 with the line hello adds 0:"hello", and the comma after
                         ' the final entry is removed below.
                         loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
@@ -383,13 +383,13 @@ Public Class EnchantWindow
             Else
                 dis += "display:{"
                 If Not NameTextBox.Text = "" Then
-                    dis = dis + "Name:" + Chr(34) + NameTextBox.Text.ToString + Chr(34) + ","
+                    dis = dis + "Name:" + Chr(34) + NameTextBox.Text + Chr(34) + ","
                 End If
                 If Not LoreTextBox.Text = "" Then
                     dis += "Lore:["
                     Dim i As Integer = 0
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text.ToString, vbCrLf)
-                    For i = 0 To getLN(LoreTextBox.Text.ToString)
+                    Dim LienChuoi() As String = Split(LoreTextBox.Text, vbCrLf)
+                    For i = 0 To getLN(LoreTextBox.Text)
                         loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
                     Next
                     loo = loo.Remove(loo.Length - 1, 1)

@@ -355,7 +355,7 @@ Public Class SecondWindowView
             If ench <> "" Or ett <> "" Then
                 diss += ",display:{"
                 If nm.Text <> "" Then
-                    diss = diss & "Name:" & """" & nm.Text.ToString & ""","
+                    diss = diss & "Name:" & """" & nm.Text & ""","
                 End If
 
                 If lore.Text <> "" Then
@@ -364,8 +364,8 @@ Public Class SecondWindowView
                     Dim tmp() As String
                     ' Each line becomes an indexed string entry. For example, lines "a" and "b"
                     ' give Lore:[0:"a",1:"b"].
-                    tmp = Split(lore.Text.ToString, vbCrLf)
-                    Dim len As Integer = getLN(lore.Text.ToString)
+                    tmp = Split(lore.Text, vbCrLf)
+                    Dim len As Integer = getLN(lore.Text)
                     ' The bound from getLN must not exceed the last index of tmp, or tmp(i)
                     ' throws.
                     For i = 0 To len
@@ -381,15 +381,15 @@ Public Class SecondWindowView
             Else
                 diss += "display:{"
                 If nm.Text <> "" Then
-                    diss = diss & "Name:" & """" & nm.Text.ToString & ""","
+                    diss = diss & "Name:" & """" & nm.Text & ""","
                 End If
 
                 If lore.Text <> "" Then
                     diss += "Lore:["
 
                     Dim tmp() As String
-                    tmp = Split(lore.Text.ToString, vbCrLf)
-                    Dim len As Integer = getLN(lore.Text.ToString)
+                    tmp = Split(lore.Text, vbCrLf)
+                    Dim len As Integer = getLN(lore.Text)
                     For i = 0 To len
                         lo = lo & i & ":" & """" & tmp(i) & ""","
                     Next

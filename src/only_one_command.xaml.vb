@@ -21,10 +21,10 @@ Public Class only_one_command
             ' The counter is raised before use, so the first command gets height offset 2 and a
             ' repeating block. Each later command gets a chain block one higher: 3, 4, and so on.
             If linecount = 2 Then
-                OOC.Text += "{id:""MinecartCommandBlock"",Command:""setblock ~0 ~" & linecount.ToString & " ~0 repeating_command_block 1 replace {auto:1b,Command:\""" & tempstring(i) & "\""}""},"
+                OOC.Text += "{id:""MinecartCommandBlock"",Command:""setblock ~0 ~" & linecount & " ~0 repeating_command_block 1 replace {auto:1b,Command:\""" & tempstring(i) & "\""}""},"
             End If
             If linecount > 2 Then
-                OOC.Text += "{id:""MinecartCommandBlock"",Command:""setblock ~0 ~" & linecount.ToString & " ~0 chain_command_block 1 replace {auto:1b,Command:\""" & tempstring(i) & "\""}""},"
+                OOC.Text += "{id:""MinecartCommandBlock"",Command:""setblock ~0 ~" & linecount & " ~0 chain_command_block 1 replace {auto:1b,Command:\""" & tempstring(i) & "\""}""},"
             End If
         Next
         ' These last two minecarts run after the setblocks and close the open Passengers lists.

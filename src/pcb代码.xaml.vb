@@ -4,7 +4,6 @@ Imports Microsoft.Win32
 Public Class pcb代码
 
     Private Sub MetroWindow_Loaded(sender As Object, e As RoutedEventArgs)
-        pcb1.Text = ""
         pcb1.Text = pcb
     End Sub
 

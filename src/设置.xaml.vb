@@ -19,10 +19,8 @@ Partial Public Class 设置
         If ((Me.物品tag.Text <> itemtag And Me.物品tag.Text <> "") Or (Me.材料tag.Text <> materialtag And Me.材料tag.Text <> "")) Then
 
 
-            Dim result = MsgBox("是否保存当前内容", MsgBoxStyle.OkCancel, "").ToString
-            ' Compares against the MsgBoxResult.Ok enum name. Cancel only skips saving; the window
-            ' still closes because e.Cancel is never set.
-            If result = "Ok" Then
+            ' Cancel only skips saving; the window still closes because e.Cancel is never set.
+            If MsgBox("是否保存当前内容", MsgBoxStyle.OkCancel, "") = MsgBoxResult.Ok Then
 
 
                 ' Each tag is saved on its own; an empty box keeps the current tag.
