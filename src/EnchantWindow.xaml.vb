@@ -370,11 +370,11 @@ Public Class EnchantWindow
                     Dim i As Integer = 0
                     ' Lore text is split on vbCrLf, and each piece becomes a numbered entry
                     ' written as index:"text".
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text, vbCrLf)
+                    Dim loreLines() As String = Split(LoreTextBox.Text, vbCrLf)
                     For i = 0 To getLN(LoreTextBox.Text)
                         ' Example: index 0 with the line hello adds 0:"hello", and the comma after
                         ' the final entry is removed below.
-                        loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
+                        loo = loo & i & ":" & Chr(34) & loreLines(i) & Chr(34) & ","
                     Next
                     loo = loo.Remove(loo.Length - 1, 1)
                     dis += loo
@@ -388,9 +388,9 @@ Public Class EnchantWindow
                 If Not LoreTextBox.Text = "" Then
                     dis += "Lore:["
                     Dim i As Integer = 0
-                    Dim LienChuoi() As String = Split(LoreTextBox.Text, vbCrLf)
+                    Dim loreLines() As String = Split(LoreTextBox.Text, vbCrLf)
                     For i = 0 To getLN(LoreTextBox.Text)
-                        loo = loo & i & ":" & Chr(34) & LienChuoi(i) & Chr(34) & ","
+                        loo = loo & i & ":" & Chr(34) & loreLines(i) & Chr(34) & ","
                     Next
                     loo = loo.Remove(loo.Length - 1, 1)
                     dis += loo
